@@ -85,7 +85,7 @@ Public Class Form1
         y(0) = CInt(amp2 * Math.Sin(f2 * tiempo + desfase))
         x(0) = CInt(amp1 * Math.Sin(f1 * tiempo))
 
-        If x(4) <> x(5) And y(4) <> y(5) Then
+        If x(9) <> x(10) And y(9) <> y(10) Then
             pizarra.DrawLine(Pens.Black, x(9), y(9), x(10), y(10))
 
         End If
