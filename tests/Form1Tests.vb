@@ -34,7 +34,7 @@ Public Class Form1Tests
             AssertTraceOnCurve(panel, pixels)
             ' Each marker is 40 units across; old ones are painted over in the panel colour.
             Dim markerArea = Math.PI * (20 * panel.Width / 2000.0 + 1) ^ 2
-            Dim beige = CountPixels(pixels, Function(c) c.ToArgb() = Color.Beige.ToArgb())
+            Dim beige = PixelsWhere(pixels, Function(c) c.ToArgb() = Color.Beige.ToArgb()).Count
             Assert.InRange(beige, 1, CInt(3 * markerArea))
         End Using
     End Sub
@@ -71,14 +71,14 @@ Public Class Form1Tests
         Return shot
     End Function
 
-    Private Shared Function CountPixels(ByVal shot As Bitmap, ByVal match As Func(Of Color, Boolean)) As Integer
-        Dim count = 0
+    Private Shared Function PixelsWhere(ByVal shot As Bitmap, ByVal match As Func(Of Color, Boolean)) As List(Of Point)
+        Dim found As New List(Of Point)
         For px = 0 To shot.Width - 1
             For py = 0 To shot.Height - 1
-                If match(shot.GetPixel(px, py)) Then count += 1
+                If match(shot.GetPixel(px, py)) Then found.Add(New Point(px, py))
             Next
         Next
-        Return count
+        Return found
     End Function
 
     ' Every black pixel must lie within 3 px of x = 500 sin 3t, y = 500 sin(4t - pi/4), mapped from
@@ -89,17 +89,10 @@ Public Class Form1Tests
             curve.Add(New PointF(CSng((500 * Math.Sin(3 * t) + 1000) * panel.Width / 2000),
                                  CSng((1000 - 500 * Math.Sin(4 * t - Math.PI / 4)) * panel.Height / 2000)))
         Next
-        Dim black = 0
-        For px = 0 To shot.Width - 1
-            For py = 0 To shot.Height - 1
-                Dim c = shot.GetPixel(px, py)
-                If c.R < 80 AndAlso c.G < 80 AndAlso c.B < 80 Then
-                    black += 1
-                    Dim x = px, y = py
-                    Assert.True(curve.Any(Function(p) (p.X - x) ^ 2 + (p.Y - y) ^ 2 <= 9), $"black pixel off the curve at ({px}, {py})")
-                End If
-            Next
+        Dim black = PixelsWhere(shot, Function(c) c.R < 80 AndAlso c.G < 80 AndAlso c.B < 80)
+        For Each pixel In black
+            Assert.True(curve.Any(Function(p) (p.X - pixel.X) ^ 2 + (p.Y - pixel.Y) ^ 2 <= 9), $"black pixel off the curve at {pixel}")
         Next
-        Assert.True(black > 100, $"only {black} black pixels drawn")
+        Assert.True(black.Count > 100, $"only {black.Count} black pixels drawn")
     End Sub
 End Class
